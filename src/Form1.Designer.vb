@@ -1,0 +1,145 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    'Form overrides dispose to clean up the component list.
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtOriginal As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtEncrypted As System.Windows.Forms.TextBox
+    Friend WithEvents btnEncrypt As System.Windows.Forms.Button
+    Friend WithEvents btnDecrypt As System.Windows.Forms.Button
+    Friend WithEvents btnClearO As System.Windows.Forms.Button
+    Friend WithEvents btnEnd As System.Windows.Forms.Button
+    Friend WithEvents Button1 As System.Windows.Forms.Button
+    <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.txtOriginal = New System.Windows.Forms.TextBox
+        Me.btnEncrypt = New System.Windows.Forms.Button
+        Me.btnDecrypt = New System.Windows.Forms.Button
+        Me.btnClearO = New System.Windows.Forms.Button
+        Me.btnEnd = New System.Windows.Forms.Button
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.txtEncrypted = New System.Windows.Forms.TextBox
+        Me.Button1 = New System.Windows.Forms.Button
+        Me.SuspendLayout()
+        '
+        'Label1
+        '
+        Me.Label1.BackColor = System.Drawing.SystemColors.ControlText
+        Me.Label1.ForeColor = System.Drawing.SystemColors.Info
+        Me.Label1.Location = New System.Drawing.Point(104, 24)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(312, 24)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "Enter The Original Text Below"
+        '
+        'txtOriginal
+        '
+        Me.txtOriginal.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtOriginal.Location = New System.Drawing.Point(16, 64)
+        Me.txtOriginal.Multiline = True
+        Me.txtOriginal.Name = "txtOriginal"
+        Me.txtOriginal.Size = New System.Drawing.Size(560, 208)
+        Me.txtOriginal.TabIndex = 1
+        Me.txtOriginal.Text = ""
+        '
+        'btnEncrypt
+        '
+        Me.btnEncrypt.Location = New System.Drawing.Point(8, 288)
+        Me.btnEncrypt.Name = "btnEncrypt"
+        Me.btnEncrypt.Size = New System.Drawing.Size(120, 32)
+        Me.btnEncrypt.TabIndex = 2
+        Me.btnEncrypt.Text = "E&ncrypt"
+        '
+        'btnDecrypt
+        '
+        Me.btnDecrypt.Location = New System.Drawing.Point(136, 288)
+        Me.btnDecrypt.Name = "btnDecrypt"
+        Me.btnDecrypt.Size = New System.Drawing.Size(128, 32)
+        Me.btnDecrypt.TabIndex = 3
+        Me.btnDecrypt.Text = "&Decrypt"
+        '
+        'btnClearO
+        '
+        Me.btnClearO.Location = New System.Drawing.Point(272, 288)
+        Me.btnClearO.Name = "btnClearO"
+        Me.btnClearO.Size = New System.Drawing.Size(112, 32)
+        Me.btnClearO.TabIndex = 4
+        Me.btnClearO.Text = "&ClearO"
+        '
+        'btnEnd
+        '
+        Me.btnEnd.Location = New System.Drawing.Point(512, 288)
+        Me.btnEnd.Name = "btnEnd"
+        Me.btnEnd.Size = New System.Drawing.Size(72, 32)
+        Me.btnEnd.TabIndex = 5
+        Me.btnEnd.Text = "&End"
+        '
+        'Label2
+        '
+        Me.Label2.BackColor = System.Drawing.SystemColors.ControlText
+        Me.Label2.ForeColor = System.Drawing.SystemColors.Info
+        Me.Label2.Location = New System.Drawing.Point(120, 336)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(312, 24)
+        Me.Label2.TabIndex = 6
+        Me.Label2.Text = "Enter the encrypted text below"
+        '
+        'txtEncrypted
+        '
+        Me.txtEncrypted.Font = New System.Drawing.Font("Microsoft Sans Serif", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.txtEncrypted.Location = New System.Drawing.Point(16, 368)
+        Me.txtEncrypted.Multiline = True
+        Me.txtEncrypted.Name = "txtEncrypted"
+        Me.txtEncrypted.Size = New System.Drawing.Size(560, 208)
+        Me.txtEncrypted.TabIndex = 7
+        Me.txtEncrypted.Text = ""
+        '
+        'Button1
+        '
+        Me.Button1.Location = New System.Drawing.Point(392, 288)
+        Me.Button1.Name = "Button1"
+        Me.Button1.Size = New System.Drawing.Size(104, 32)
+        Me.Button1.TabIndex = 8
+        Me.Button1.Text = "C&learE"
+        '
+        'Form1
+        '
+        Me.AutoScaleBaseSize = New System.Drawing.Size(11, 24)
+        Me.ClientSize = New System.Drawing.Size(584, 614)
+        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.txtEncrypted)
+        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.btnEnd)
+        Me.Controls.Add(Me.btnClearO)
+        Me.Controls.Add(Me.btnDecrypt)
+        Me.Controls.Add(Me.btnEncrypt)
+        Me.Controls.Add(Me.txtOriginal)
+        Me.Controls.Add(Me.Label1)
+        Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.Name = "Form1"
+        Me.Text = "Encryption Demonstration Substitution and Transposition By: Jane Doe"
+        Me.ResumeLayout(False)
+
+    End Sub
+
+#End Region
+
+End Class
