@@ -13,23 +13,22 @@ Public Class Form1Tests
         CType(form.Controls(name), Button).PerformClick()
     End Sub
 
-    ' Encrypts text in a shown window and returns the lower box.
-    Private Shared Function Encrypt(text As String) As String
+    ' Puts text into the source box of a shown window, presses the button, returns the target box.
+    Private Shared Function Run(button As String, source As String, text As String, target As String) As String
         Using form As New Crypto_program.Form1()
             form.Show()
-            Box(form, "txtOriginal").Text = text
-            Press(form, "btnEncrypt")
-            Return Box(form, "txtEncrypted").Text
+            Box(form, source).Text = text
+            Press(form, button)
+            Return Box(form, target).Text
         End Using
     End Function
 
+    Private Shared Function Encrypt(text As String) As String
+        Return Run("btnEncrypt", "txtOriginal", text, "txtEncrypted")
+    End Function
+
     Private Shared Function Decrypt(cipher As String) As String
-        Using form As New Crypto_program.Form1()
-            form.Show()
-            Box(form, "txtEncrypted").Text = cipher
-            Press(form, "btnDecrypt")
-            Return Box(form, "txtOriginal").Text
-        End Using
+        Return Run("btnDecrypt", "txtEncrypted", cipher, "txtOriginal")
     End Function
 
     ' Mono removes a disposed form's window only when messages are next handled; until then the
