@@ -27,7 +27,7 @@ Partial Public Class Form1
     Friend WithEvents btnDecrypt As System.Windows.Forms.Button
     Friend WithEvents btnClearO As System.Windows.Forms.Button
     Friend WithEvents btnEnd As System.Windows.Forms.Button
-    Friend WithEvents Button1 As System.Windows.Forms.Button
+    Friend WithEvents btnClearE As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.Label1 = New System.Windows.Forms.Label
         Me.txtOriginal = New System.Windows.Forms.TextBox
@@ -37,7 +37,7 @@ Partial Public Class Form1
         Me.btnEnd = New System.Windows.Forms.Button
         Me.Label2 = New System.Windows.Forms.Label
         Me.txtEncrypted = New System.Windows.Forms.TextBox
-        Me.Button1 = New System.Windows.Forms.Button
+        Me.btnClearE = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
         'Label1
@@ -112,19 +112,19 @@ Partial Public Class Form1
         Me.txtEncrypted.TabIndex = 7
         Me.txtEncrypted.Text = ""
         '
-        'Button1
+        'btnClearE
         '
-        Me.Button1.Location = New System.Drawing.Point(392, 288)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(104, 32)
-        Me.Button1.TabIndex = 8
-        Me.Button1.Text = "C&learE"
+        Me.btnClearE.Location = New System.Drawing.Point(392, 288)
+        Me.btnClearE.Name = "btnClearE"
+        Me.btnClearE.Size = New System.Drawing.Size(104, 32)
+        Me.btnClearE.TabIndex = 8
+        Me.btnClearE.Text = "C&learE"
         '
         'Form1
         '
         Me.AutoScaleBaseSize = New System.Drawing.Size(11, 24)
         Me.ClientSize = New System.Drawing.Size(584, 614)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.btnClearE)
         Me.Controls.Add(Me.txtEncrypted)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.btnEnd)

@@ -79,7 +79,7 @@ Public Class Form1Tests
             Assert.Equal("", Box(form, "txtOriginal").Text)
             Assert.Equal("cipher", Box(form, "txtEncrypted").Text)
             Box(form, "txtOriginal").Text = "plain"
-            Press(form, "Button1")
+            Press(form, "btnClearE")
             Assert.Equal("", Box(form, "txtEncrypted").Text)
             Assert.Equal("plain", Box(form, "txtOriginal").Text)
         End Using
