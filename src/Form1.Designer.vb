@@ -19,9 +19,9 @@ Partial Public Class Form1
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
-    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents lblOriginal As System.Windows.Forms.Label
     Friend WithEvents txtOriginal As System.Windows.Forms.TextBox
-    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents lblEncrypted As System.Windows.Forms.Label
     Friend WithEvents txtEncrypted As System.Windows.Forms.TextBox
     Friend WithEvents btnEncrypt As System.Windows.Forms.Button
     Friend WithEvents btnDecrypt As System.Windows.Forms.Button
@@ -29,26 +29,26 @@ Partial Public Class Form1
     Friend WithEvents btnEnd As System.Windows.Forms.Button
     Friend WithEvents btnClearE As System.Windows.Forms.Button
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
-        Me.Label1 = New System.Windows.Forms.Label
+        Me.lblOriginal = New System.Windows.Forms.Label
         Me.txtOriginal = New System.Windows.Forms.TextBox
         Me.btnEncrypt = New System.Windows.Forms.Button
         Me.btnDecrypt = New System.Windows.Forms.Button
         Me.btnClearO = New System.Windows.Forms.Button
         Me.btnEnd = New System.Windows.Forms.Button
-        Me.Label2 = New System.Windows.Forms.Label
+        Me.lblEncrypted = New System.Windows.Forms.Label
         Me.txtEncrypted = New System.Windows.Forms.TextBox
         Me.btnClearE = New System.Windows.Forms.Button
         Me.SuspendLayout()
         '
-        'Label1
+        'lblOriginal
         '
-        Me.Label1.BackColor = System.Drawing.SystemColors.ControlText
-        Me.Label1.ForeColor = System.Drawing.SystemColors.Info
-        Me.Label1.Location = New System.Drawing.Point(104, 24)
-        Me.Label1.Name = "Label1"
-        Me.Label1.Size = New System.Drawing.Size(312, 24)
-        Me.Label1.TabIndex = 0
-        Me.Label1.Text = "Enter The Original Text Below"
+        Me.lblOriginal.BackColor = System.Drawing.SystemColors.ControlText
+        Me.lblOriginal.ForeColor = System.Drawing.SystemColors.Info
+        Me.lblOriginal.Location = New System.Drawing.Point(104, 24)
+        Me.lblOriginal.Name = "lblOriginal"
+        Me.lblOriginal.Size = New System.Drawing.Size(312, 24)
+        Me.lblOriginal.TabIndex = 0
+        Me.lblOriginal.Text = "Enter The Original Text Below"
         '
         'txtOriginal
         '
@@ -92,15 +92,15 @@ Partial Public Class Form1
         Me.btnEnd.TabIndex = 5
         Me.btnEnd.Text = "&End"
         '
-        'Label2
+        'lblEncrypted
         '
-        Me.Label2.BackColor = System.Drawing.SystemColors.ControlText
-        Me.Label2.ForeColor = System.Drawing.SystemColors.Info
-        Me.Label2.Location = New System.Drawing.Point(120, 336)
-        Me.Label2.Name = "Label2"
-        Me.Label2.Size = New System.Drawing.Size(312, 24)
-        Me.Label2.TabIndex = 6
-        Me.Label2.Text = "Enter the encrypted text below"
+        Me.lblEncrypted.BackColor = System.Drawing.SystemColors.ControlText
+        Me.lblEncrypted.ForeColor = System.Drawing.SystemColors.Info
+        Me.lblEncrypted.Location = New System.Drawing.Point(120, 336)
+        Me.lblEncrypted.Name = "lblEncrypted"
+        Me.lblEncrypted.Size = New System.Drawing.Size(312, 24)
+        Me.lblEncrypted.TabIndex = 6
+        Me.lblEncrypted.Text = "Enter the encrypted text below"
         '
         'txtEncrypted
         '
@@ -126,13 +126,13 @@ Partial Public Class Form1
         Me.ClientSize = New System.Drawing.Size(584, 614)
         Me.Controls.Add(Me.btnClearE)
         Me.Controls.Add(Me.txtEncrypted)
-        Me.Controls.Add(Me.Label2)
+        Me.Controls.Add(Me.lblEncrypted)
         Me.Controls.Add(Me.btnEnd)
         Me.Controls.Add(Me.btnClearO)
         Me.Controls.Add(Me.btnDecrypt)
         Me.Controls.Add(Me.btnEncrypt)
         Me.Controls.Add(Me.txtOriginal)
-        Me.Controls.Add(Me.Label1)
+        Me.Controls.Add(Me.lblOriginal)
         Me.Font = New System.Drawing.Font("Microsoft Sans Serif", 15.75!, System.Drawing.FontStyle.Bold Or System.Drawing.FontStyle.Italic, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.Name = "Form1"
         Me.Text = "Encryption Demonstration Substitution and Transposition By: Jane Doe"
