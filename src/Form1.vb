@@ -237,7 +237,7 @@ Partial Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearE.Click
+    Private Sub btnClearE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClearE.Click
 
         txtEncrypted.Clear()
 
